@@ -1,0 +1,50 @@
+Partial Class frmMaster
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
+    Friend WithEvents pnlEditorJadwal As System.Windows.Forms.Panel
+    Friend WithEvents tbSchedule As System.Windows.Forms.ListView
+    Friend WithEvents colScheduleNo As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colScheduleWaktu As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colScheduleIdexSuara As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colScheduleSuara As System.Windows.Forms.ColumnHeader
+    Friend WithEvents listVoice As System.Windows.Forms.ListBox
+    Friend WithEvents pnlHome As System.Windows.Forms.Panel
+    Friend WithEvents radMenuSenin As DevComponents.DotNetBar.RadialMenuItem
+    Friend WithEvents radMenuSelasa As DevComponents.DotNetBar.RadialMenuItem
+    Friend WithEvents radMenuRabu As DevComponents.DotNetBar.RadialMenuItem
+    Friend WithEvents radMenuKamis As DevComponents.DotNetBar.RadialMenuItem
+    Friend WithEvents radMenuJumat As DevComponents.DotNetBar.RadialMenuItem
+    Friend WithEvents radMenuSabtu As DevComponents.DotNetBar.RadialMenuItem
+    Friend WithEvents radMenuMinggu As DevComponents.DotNetBar.RadialMenuItem
+    Friend WithEvents RadialMenu1 As DevComponents.DotNetBar.RadialMenu
+    Friend WithEvents radMenuHari As DevComponents.DotNetBar.RadialMenu
+    Friend WithEvents radMenuSuara As DevComponents.DotNetBar.RadialMenu
+    Friend WithEvents radMenuListSuara As DevComponents.DotNetBar.RadialMenuItem
+    Friend WithEvents radMenuSuaraRef As DevComponents.DotNetBar.RadialMenuItem
+    Friend WithEvents radMenuSuaraKonversi As DevComponents.DotNetBar.RadialMenuItem
+    Friend WithEvents radMenuProduk As DevComponents.DotNetBar.RadialMenu
+    Friend WithEvents radDownloadWaktu As DevComponents.DotNetBar.RadialMenuItem
+    Friend WithEvents radDownloadTanggal As DevComponents.DotNetBar.RadialMenuItem
+    Friend WithEvents radDownloadHari As DevComponents.DotNetBar.RadialMenuItem
+    Friend WithEvents radMenuSuaraRefresh As DevComponents.DotNetBar.RadialMenuItem
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txWaktuDetik As DevComponents.Editors.IntegerInput
+    Friend WithEvents txWaktuMenit As DevComponents.Editors.IntegerInput
+    Friend WithEvents txWaktuJam As DevComponents.Editors.IntegerInput
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents radMenuAdmin As DevComponents.DotNetBar.RadialMenu
+    Friend WithEvents radMenuInfoPembuat As DevComponents.DotNetBar.RadialMenuItem
+    Friend WithEvents pnlHelp As System.Windows.Forms.Panel
+    Friend WithEvents webHelp As System.Windows.Forms.WebBrowser
+    Friend WithEvents listHelp As System.Windows.Forms.ListBox
+    Friend WithEvents listLink As System.Windows.Forms.ListBox
+    Friend WithEvents radMenuJadwalBaru As DevComponents.DotNetBar.RadialMenuItem
+    Friend WithEvents radMenuJadwalBuka As DevComponents.DotNetBar.RadialMenuItem
+    Friend WithEvents radJadwalSimpan As DevComponents.DotNetBar.RadialMenuItem
+    Friend WithEvents Notify As System.Windows.Forms.NotifyIcon
+    Friend WithEvents cProgress As DevComponents.DotNetBar.Controls.CircularProgress
+    Friend WithEvents picProgress As System.Windows.Forms.PictureBox
+    Friend WithEvents serial As System.IO.Ports.SerialPort
+End Class

@@ -27,14 +27,27 @@ Public Module Bantu
                 If nilai IsNot Nothing AndAlso nilai.StartsWith(dasar) Then f.SetValue(form, folder & nilai.Substring(dasar.Length).Replace("\", "/"))
             End If
         Next
+        If TypeOf form Is frmMaster Then
+            form.LocImei = folder & "bseimeigs.dll"
+            form.LocImeiOff = folder & "bseimeigsoff.dll"
+        End If
     End Sub
 
     Public Function MasterBaru(ByVal folder As String) As frmMaster
         Dim m As New frmMaster()
         ArahkanJalur(m, folder)
-        m.ImeiProduk = ImeiUji
         Return m
     End Function
+
+    ' Folder siap mulai: file aktivasi, daftar suara, config dengan nama driver, kunci Run Mono.
+    Public Sub SiapkanMulai(ByVal m As frmMaster)
+        File.WriteAllText(m.LocImei, m.anEncode.EnHexMirror(ImeiUji))
+        File.WriteAllText(m.LocVoice, "001;1;16044;bel1.wav;Belum Dikonversi; -- ")
+        File.WriteAllText(m.LocConfig, "id:" & vbCrLf & "dv:USB-SERIAL CH340" & vbCrLf)
+        Directory.CreateDirectory(KunciRun)
+    End Sub
+
+    Public Const KunciRun As String = "/etc/mono/registry/LocalMachine/software/microsoft/windows/currentversion/run"
 
     ' Instans bawaan My.Forms.frmMaster yang dipakai form lain.
     Public Function MasterBawaan(ByVal folder As String) As frmMaster
@@ -44,7 +57,6 @@ Public Module Bantu
         prop.SetValue(forms, Nothing)
         Dim m As frmMaster = prop.GetValue(forms)
         ArahkanJalur(m, folder)
-        m.ImeiProduk = ImeiUji
         Return m
     End Function
 

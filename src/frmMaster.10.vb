@@ -416,7 +416,7 @@ Partial Public Class frmMaster
     End Sub
 
     Private Sub tmsKosongkan_Click(ByVal sender As Object, ByVal e As EventArgs) Handles tmsKosongkan.Click
-        Dim perjam As Integer
+        Dim perjam As Integer = HariTerpilih
         Dim listDurasi = ""
         Dim I As Integer, t As String
         For I = 1 To 64
@@ -446,7 +446,7 @@ Partial Public Class frmMaster
         End Select
         LoadJadwal(HariTerpilih)
     End Sub
-    Private Sub MainkanToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub MainkanToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbVoice.MouseDoubleClick
         Dim itemskiru As Integer
         Dim fileVoice As String
         itemskiru = tbVoice.SelectedItems.Count

@@ -1185,6 +1185,10 @@ Partial Class frmMaster
         '
         Me.tmrDownloadSchedule.Interval = 1500
         '
+        'Timer1
+        '
+        Me.Timer1.Enabled = True
+        '
         'cmsEditorJadwal
         '
         Me.cmsEditorJadwal.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmGandakan, Me.ToolStripMenuItem1, Me.tmsHapus, Me.tmsKosongkan, Me.ToolStripMenuItem3, Me.BacaToolStripMenuItem, Me.TulisToolStripMenuItem})

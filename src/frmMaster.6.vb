@@ -402,11 +402,11 @@ Partial Public Class frmMaster
                 tempStr = anString.OpenFilex(LocJadwal_7)
             End If
             If mergeAll = "" Then
-                mergeAll = tempStr
+                mergeAll = tempStr & vbNewLine
             Else
                 ' No separator is added, so each day file has to end with its own line break for
                 ' rows to stay on separate lines.
-                mergeAll = mergeAll & tempStr
+                mergeAll = mergeAll & tempStr & vbNewLine
             End If
         Next
 

@@ -266,6 +266,13 @@ Namespace DevComponents.Editors
         Public ReadOnly Property ButtonFreeText As New DevComponents.DotNetBar.InputButtonSettings
         Public Property ShowUpDown As Boolean = True
 
+        ' Klik pada kotak isian atau tombol naik/turun adalah klik pada kontrol ini.
+        Public Sub New()
+            For Each bagian As Control In Controls
+                AddHandler bagian.Click, Sub(s, e) OnClick(e)
+            Next
+        End Sub
+
         Public Property MinValue As Integer
             Get
                 Return CInt(Minimum)

@@ -57,8 +57,9 @@ Partial Public Class frmMaster
     End Sub
 
     Private Function GetDuration(filename As String) As Double
-        Dim reader As NAudio.Wave.WaveFileReader = New NAudio.Wave.WaveFileReader(filename)
-        Return reader.TotalTime.TotalSeconds
+        Using reader As NAudio.Wave.WaveFileReader = New NAudio.Wave.WaveFileReader(filename)
+            Return reader.TotalTime.TotalSeconds
+        End Using
     End Function
 
     Public Sub HardwareSetTime()

@@ -110,6 +110,18 @@ Public Class StartupTests
     End Sub
 
     <Fact>
+    Public Sub IkonBakiMengecilkanDanMemulihkan()
+        Dim m As frmMaster = MasterBaru(FolderBaru())
+        Panggil(m, "Notify_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(FormWindowState.Minimized, m.WindowState)
+        Panggil(m, "Notify_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(FormWindowState.Normal, m.WindowState)
+        m.WindowState = FormWindowState.Minimized
+        Panggil(m, "Notify_MouseDoubleClick", Nothing, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
+        Assert.Equal(FormWindowState.Normal, m.WindowState)
+    End Sub
+
+    <Fact>
     Public Sub EditorConfigDanJadwalMenyimpan()
         Dim m As frmMaster = MasterBawaan(FolderBaru())
         File.WriteAllText(m.LocConfig, "id:guru" & vbCrLf)

@@ -112,10 +112,15 @@ Public Class StartupTests
     <Fact>
     Public Sub IkonBakiMengecilkanDanMemulihkan()
         Dim m As frmMaster = MasterBaru(FolderBaru())
+        SiapkanMulai(m)
+        m.IsLogin = True
+        ' Tanpa pengelola jendela di Xvfb, keadaan jendela hanya tercatat sebelum form tampil.
         Panggil(m, "Notify_Click", Nothing, EventArgs.Empty)
         Assert.Equal(FormWindowState.Minimized, m.WindowState)
-        Panggil(m, "Notify_Click", Nothing, EventArgs.Empty)
+        Assert.StartsWith("Cylano akan tetap berjalan", m.Notify.BalloonTipText)
+        DenganPesan(Sub() Panggil(m, "Notify_Click", Nothing, EventArgs.Empty), DialogResult.No)
         Assert.Equal(FormWindowState.Normal, m.WindowState)
+        Assert.True(m.Visible)
         m.WindowState = FormWindowState.Minimized
         Panggil(m, "Notify_MouseDoubleClick", Nothing, New MouseEventArgs(MouseButtons.Left, 2, 0, 0, 0))
         Assert.Equal(FormWindowState.Normal, m.WindowState)

@@ -35,8 +35,7 @@ Partial Public Class frmMaster
     End Sub
 
     ''' <summary>
-    ''' Dialog file suara berformat SoundSource; file terpilih disalin ke folder voice. Kosong bila
-    ''' dibatalkan.
+    ''' Dialog file suara berformat SoundSource; jalur file terpilih, kosong bila dibatalkan.
     ''' </summary>
     Private Function PilihFileSuara() As String
         Dim OpenFD As New OpenFileDialog

@@ -3,13 +3,13 @@
 # runs from the program's output folder (archives are extracted into the current folder).
 set -e
 cd "$(dirname "$0")"
-[ -f src/bin/Debug/ScheduleMakerFast.exe ] || dotnet build src
+[ -f "src/bin/Debug/Cylano G-Series.exe" ] || dotnet build src
 RUNKEY=/etc/mono/registry/LocalMachine/software/microsoft/windows/currentversion/run
 [ -d "$RUNKEY" ] || mkdir -p "$RUNKEY" 2>/dev/null || sudo mkdir -p "$RUNKEY"
 cd src/bin/Debug
 export MONO_IOMAP=all
 if [ -n "$DISPLAY" ]; then
-  exec mono ScheduleMakerFast.exe "$@"
+  exec mono "Cylano G-Series.exe" "$@"
 else
-  exec xvfb-run -a mono ScheduleMakerFast.exe "$@"
+  exec xvfb-run -a mono "Cylano G-Series.exe" "$@"
 fi

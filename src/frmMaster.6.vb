@@ -404,8 +404,8 @@ Partial Public Class frmMaster
             If mergeAll = "" Then
                 mergeAll = tempStr & vbNewLine
             Else
-                ' No separator is added, so each day file has to end with its own line break for
-                ' rows to stay on separate lines.
+                ' Each day file ends with a line break here, so its last row stays apart from the
+                ' next day's first row.
                 mergeAll = mergeAll & tempStr & vbNewLine
             End If
         Next

@@ -172,7 +172,7 @@ Partial Public Class frmMaster
                 buferRaw = buferRaw & vbCrLf & z1
                 Debug.Print(buferRaw)
             Else
-                If sinkron >= tbSchedule.Items.Count - 1 Then
+                If sinkron >= tbSchedule.Items.Count Then
                     z1 = Format(HariTerpilih, "00") & " " & Format(i, "00") & " -- -- -- -- --"
                     buferRaw = buferRaw & vbCrLf & z1
                     Debug.Print(buferRaw)

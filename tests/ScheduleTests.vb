@@ -79,12 +79,37 @@ Public Class ScheduleTests
         Dim m As frmMaster = MasterJadwal()
         Pilih(m, 1)
         m.txWaktuJam.Value = 8
-        Pilih(m, 0)
+        Pilih(m, 63)
+        m.txWaktuJam.Value = 21
+        Pilih(m, 0, 2)
         Panggil(m, "tmsHapus_Click", Nothing, EventArgs.Empty)
         Dim b() As String = Baris(m, 2)
         Assert.Equal(64, b.Length)
         Assert.Equal("02 01 08 -- -- -- --", b(0))
+        Assert.Equal("02 62 21 -- -- -- --", b(61))
+        Assert.Equal("02 64 -- -- -- -- --", b(63))
         Assert.Equal("08:--:--", m.tbSchedule.Items(0).SubItems(1).Text)
+    End Sub
+
+    <Fact>
+    Public Sub SaklarHidupDenganFileHariBawaan()
+        Dim m As frmMaster = MasterBaru(FolderBaru())
+        For hari As Integer = 1 To 7
+            Dim lokasi As String = CStr(Ambil(m, "LocJadwal_" & hari))
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Path.GetFileName(lokasi)), lokasi)
+        Next
+        m.switchOnOff.Value = True
+        Assert.True(m.tmrAlarm.Enabled)
+        Assert.Equal(64, m.tbSchedule.Items.Count)
+
+        Dim bawaan As New List(Of String)
+        For hari As Integer = 1 To 7
+            bawaan.Add(File.ReadAllText(CStr(Ambil(m, "LocJadwal_" & hari))))
+        Next
+        Panggil(m, "CreateDefaultJpo")
+        For hari As Integer = 1 To 7
+            Assert.Equal(File.ReadAllText(CStr(Ambil(m, "LocJadwal_" & hari))), bawaan(hari - 1))
+        Next
     End Sub
 
     <Fact>

@@ -14,6 +14,14 @@ Public Class StartupTests
     End Function
 
     <Fact>
+    Public Sub JedaEksporDalamMilidetik()
+        Dim m As frmMaster = MasterTampil(FolderBaru())
+        Dim sw As Stopwatch = Stopwatch.StartNew()
+        Panggil(m, "TimerManual", CLng(Ambil(m, "dutyCycle1s")) * 200)
+        Assert.InRange(sw.ElapsedMilliseconds, 0, 2000)
+    End Sub
+
+    <Fact>
     Public Sub PenghitungPeluncuranBertambah()
         Dim m As frmMaster = MasterBaru(FolderBaru())
         Panggil(m, "LoadFeedRate")
@@ -103,6 +111,7 @@ Public Class StartupTests
         Directory.CreateDirectory(KunciRun)
         Panggil(m, "CreateAutoRun")
         Assert.True(Panggil(m, "CheckAutoRun"))
+        Assert.Equal(Path.GetFileName(GetType(frmMaster).Assembly.Location), Path.GetFileName(m.LocExe))
         Assert.True(m.radMenuPengaturanAutorun.Visible)
         Panggil(m, "DeleteAutoRun")
         Assert.False(Panggil(m, "CheckAutoRun"))

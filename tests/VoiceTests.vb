@@ -115,6 +115,24 @@ Public Class VoiceTests
     End Sub
 
     <Fact>
+    Public Sub PaketSuaraSetupBerisiDuaSuara()
+        Dim m As frmMaster = MasterBaru(FolderBaru())
+        Dim asal As String = Directory.GetCurrentDirectory()
+        Try
+            Directory.SetCurrentDirectory(m.LocAppPath)
+            m.UnZip(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "setup", "paket_suara.zip"))
+        Finally
+            Directory.SetCurrentDirectory(asal)
+        End Try
+        Panggil(m, "radMenuListSuara_Click", Nothing, EventArgs.Empty)
+        Assert.Equal(2, m.tbVoice.Items.Count)
+        For Each baris As ListViewItem In m.tbVoice.Items
+            Assert.Equal(New FileInfo(m.LocDirVoice & baris.SubItems(3).Text).Length.ToString(), baris.SubItems(2).Text)
+            Assert.Equal(CInt(Panggil(m, "GetDuration", m.LocDirVoice & baris.SubItems(3).Text)).ToString(), baris.SubItems(1).Text)
+        Next
+    End Sub
+
+    <Fact>
     Public Sub KonversiSatuWav()
         Dim m As frmMaster = MasterSuara()
         Dim handle As IntPtr = m.tbKonversi.Handle
@@ -132,6 +150,7 @@ Public Class VoiceTests
         Assert.Equal(4000, New FileInfo(m.LocDirVoice & "0001.ad4").Length)
         Assert.Equal("002;1;16044;bel2.wav;Telah Dikonversi;8022", b(1))
         Assert.StartsWith("003;1;16044;hilang.wav;Error: file not found", b(2))
+        Assert.DoesNotContain(vbLf, b(2))
         Assert.False(Panggil(m, "UpdateSoundListKonversi"))
     End Sub
 

@@ -6,6 +6,8 @@ Imports System.IO
 Module Program
 
     Function Main(ByVal args() As String) As Integer
+        ' Baris keluaran diakhiri CrLf, seperti program konsol Windows yang digantikannya.
+        Console.Out.NewLine = vbCrLf
         If args.Length < 2 OrElse args(0) <> "-E4" Then
             Console.WriteLine("Usage: AD4CONVERTER -E4 <file.wav>")
             Return 1

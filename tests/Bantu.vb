@@ -39,9 +39,13 @@ Public Module Bantu
         Return m
     End Function
 
-    ' Folder siap mulai: file aktivasi, daftar suara, config dengan nama driver, kunci Run Mono.
+    ' Folder siap mulai: file aktivasi, daftar suara, config dengan nama driver, file hari bawaan, kunci Run Mono.
     Public Sub SiapkanMulai(ByVal m As frmMaster)
         File.WriteAllText(m.LocImei, m.anEncode.EnHexMirror(ImeiUji))
+        For hari As Integer = 1 To 7
+            Dim lokasi As String = CStr(Ambil(m, "LocJadwal_" & hari))
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Path.GetFileName(lokasi)), lokasi, True)
+        Next
         File.WriteAllText(m.LocVoice, "001;1;16044;bel1.wav;Belum Dikonversi; -- ")
         File.WriteAllText(m.LocConfig, "id:" & vbCrLf & "dv:USB-SERIAL CH340" & vbCrLf)
         Directory.CreateDirectory(KunciRun)

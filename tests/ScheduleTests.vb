@@ -94,10 +94,7 @@ Public Class ScheduleTests
     <Fact>
     Public Sub SaklarHidupDenganFileHariBawaan()
         Dim m As frmMaster = MasterBaru(FolderBaru())
-        For hari As Integer = 1 To 7
-            Dim lokasi As String = CStr(Ambil(m, "LocJadwal_" & hari))
-            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Path.GetFileName(lokasi)), lokasi)
-        Next
+        SiapkanMulai(m)
         m.switchOnOff.Value = True
         Assert.True(m.tmrAlarm.Enabled)
         Assert.Equal(64, m.tbSchedule.Items.Count)

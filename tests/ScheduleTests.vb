@@ -99,13 +99,13 @@ Public Class ScheduleTests
         Assert.True(m.tmrAlarm.Enabled)
         Assert.Equal(64, m.tbSchedule.Items.Count)
 
-        Dim bawaan As New List(Of String)
+        Dim bawaan As New List(Of String())
         For hari As Integer = 1 To 7
-            bawaan.Add(File.ReadAllText(CStr(Ambil(m, "LocJadwal_" & hari))))
+            bawaan.Add(Baris(m, hari))
         Next
         Panggil(m, "CreateDefaultJpo")
         For hari As Integer = 1 To 7
-            Assert.Equal(File.ReadAllText(CStr(Ambil(m, "LocJadwal_" & hari))), bawaan(hari - 1))
+            Assert.Equal(Baris(m, hari), bawaan(hari - 1))
         Next
     End Sub
 

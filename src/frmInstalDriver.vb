@@ -34,7 +34,8 @@ Public Class frmInstalDriver
                 Return getWMIInfo
             Next
         Catch ex As Exception
-            getWMIInfo = ex.Message
+            ' Without WMI the framework tells the OS architecture.
+            getWMIInfo = If(Environment.Is64BitOperatingSystem, "64-bit", "32-bit")
         End Try
     End Function
 
@@ -68,11 +69,11 @@ Public Class frmInstalDriver
     End Sub
     Private Sub SetFolderPermission()
         Dim dirPath As String = LocAppPath
-        Dim userAccount As String = "Everyone"
+        Dim userAccount As String = Environment.UserDomainName & "\" & Environment.UserName
         Dim owner As New DirectoryInfo(dirPath)
 
         Dim ds As DirectorySecurity = New DirectorySecurity()
-        ds.AddAccessRule(New FileSystemAccessRule(userAccount, FileSystemRights.FullControl, InheritanceFlags.ContainerInherit Or InheritanceFlags.ObjectInherit, PropagationFlags.None, AccessControlType.Allow))
+        ds.AddAccessRule(New FileSystemAccessRule(userAccount, FileSystemRights.Modify, InheritanceFlags.ContainerInherit Or InheritanceFlags.ObjectInherit, PropagationFlags.None, AccessControlType.Allow))
 
         owner.SetAccessControl(ds)
     End Sub

@@ -131,8 +131,9 @@ Public Class frmLogin
         Try
             Dim DataFromServer As String
 
-            Dim webClient As New System.Net.WebClient
-            DataFromServer = webClient.DownloadString(strURL)
+            Using webClient As New System.Net.WebClient
+                DataFromServer = webClient.DownloadString(strURL)
+            End Using
 
             If DataFromServer <> "" Then
                 ReturnString = DataFromServer

@@ -19,7 +19,7 @@ Partial Public Class frmMaster
             currentVersion = New System.Net.WebClient().DownloadString(versLink)
             If currentVersion <> "" Then
                 If Val(currentVersion) > 0 Then
-                    If CDbl(currentVersion) <> VersiAplikasi Then
+                    If Val(currentVersion) <> VersiAplikasi Then
 
                         infoversLink = "http://updates.example/infoversion.php?s=" & AppSeries & "&v=" & currentVersion
                         statInfoVersi = New System.Net.WebClient().DownloadString(infoversLink)
@@ -28,7 +28,7 @@ Partial Public Class frmMaster
                         MsgBox("Terdapat versi baru besekotis, update aplikasi anda", MsgBoxStyle.Information, CaptionApp)
 
                         'Download update
-                        versLink = "http://updates.example/download.php?s=" & AppSeries & "&v=" & currentVersion
+                        versLink = "https://updates.example/download.php?s=" & AppSeries & "&v=" & currentVersion
                         LinkAppUpdate = versLink
 
                         If statInfoVersi <> "" Then
@@ -78,7 +78,7 @@ Partial Public Class frmMaster
                     Dim lastVerFirmware = New System.Net.WebClient().DownloadString(versLink)
                     If lastVerFirmware <> "" Then
                         If Val(lastVerFirmware) > 0 Then
-                            If CDbl(lastVerFirmware) <> VersiFirmware Then
+                            If Val(lastVerFirmware) <> VersiFirmware Then
 
                                 infoversLink = "http://updates.example/infoversion.php?s=" & AppSeries & "&f=" & lastVerFirmware
                                 Dim infoFirmw As String = ""
@@ -94,7 +94,7 @@ Partial Public Class frmMaster
                                 MsgBox("Terdapat firmware baru, update firmware anda ke versi " & lastVerFirmware, MsgBoxStyle.Information, CaptionApp)
 
                                 'Download update
-                                versLink = "http://updates.example/download.php?s=" & AppSeries & "&f=" & lastVerFirmware
+                                versLink = "https://updates.example/download.php?s=" & AppSeries & "&f=" & lastVerFirmware
                                 LinkAppUpdate = versLink
 
                                 tempVersionFirmware = CInt(lastVerFirmware)
@@ -165,7 +165,7 @@ Partial Public Class frmMaster
             currentVersion = New System.Net.WebClient().DownloadString(versLink)
             If currentVersion <> "" Then
                 If Val(currentVersion) > 0 Then
-                    If CDbl(currentVersion) <> VersiAplikasi Then
+                    If Val(currentVersion) <> VersiAplikasi Then
 
                         infoversLink = "http://updates.example/infoversion.php?s=" & AppSeries & "&v=" & currentVersion
                         Debug.Print(infoversLink)
@@ -174,7 +174,7 @@ Partial Public Class frmMaster
 
 
                         'Download update
-                        versLink = "http://updates.example/download.php?s=" & AppSeries & "&v=" & currentVersion
+                        versLink = "https://updates.example/download.php?s=" & AppSeries & "&v=" & currentVersion
                         currentLine = Split(statInfoVersi, ";")
                         lstVersion.Items.Clear()
                         For i = 0 To UBound(currentLine)
@@ -316,7 +316,7 @@ Partial Public Class frmMaster
         End While
         TimerManual(dutyCycle1s)
 
-        Call Shell("""" & LocBat & """", vbNormalFocus)
+        Call Shell("""" & LocBat & """", vbNormalFocus, True)
         If File.Exists(LocFileUpdateSetup) And File.Exists(LocFileUpdateSetupMSI) Then
             If MsgBox("Terdapat aplikasi yang baru, klik YES untuk instal aplikasi dan klik NO untuk mengabaikan instalasi", MsgBoxStyle.YesNo, CaptionApp) = MsgBoxResult.Yes Then
                 Call Shell("""" & LocFileUpdateSetup & """")
@@ -325,7 +325,6 @@ Partial Public Class frmMaster
                 File.Delete(LocFileUpdateSetup)
                 File.Delete(LocFileUpdateSetupMSI)
             End If
-            End
         End If
 
     End Sub
@@ -337,6 +336,7 @@ Partial Public Class frmMaster
         Try
             clsClient.DownloadFile(sURL, Destination)
         Catch ex As Exception
+            frmDownloadWait.Close()
             MsgBox(ex.Message, MsgBoxStyle.Information, CaptionApp)
             Return
         End Try
@@ -376,7 +376,8 @@ Partial Public Class frmMaster
         Try
             clsClient.DownloadFile(sURL, Destination)
         Catch ex As Exception
-
+            frmDownloadWait.Close()
+            MsgBox(ex.Message, MsgBoxStyle.Information, CaptionApp)
             Exit Sub
         End Try
 

@@ -31,8 +31,9 @@ Partial Public Class frmMaster
                         pbKonversi.Value = pbValTemp
                     Else
                         MsgBox("MicroSD tidak dapat memuat semua daftar suara yang dibuat", MsgBoxStyle.Critical, CaptionApp)
-                        ' Leaving here skips the last line, so btnKonversiSimpan keeps its
-                        ' previous state.
+                        ' The set does not fit, so it cannot be saved.
+                        btnKonversiSimpan.Enabled = False
+                        Label5.Text = "Total : melebihi kapasitas microSD"
                         Exit Sub
                     End If
 
@@ -175,8 +176,8 @@ Partial Public Class frmMaster
             End If
         Loop
 
-        ' Shell returns without waiting for 7z to finish.
-        Shell(Chr(34) + LocBat + Chr(34), AppWinStyle.NormalFocus)
+        ' Shell waits for 7z to finish.
+        Shell(Chr(34) + LocBat + Chr(34), AppWinStyle.NormalFocus, True)
 
     End Sub
 
@@ -205,7 +206,7 @@ Partial Public Class frmMaster
             End If
         Loop
 
-        Shell(Chr(34) + LocBat + Chr(34), AppWinStyle.NormalFocus)
+        Shell(Chr(34) + LocBat + Chr(34), AppWinStyle.NormalFocus, True)
 
     End Sub
 
@@ -215,8 +216,8 @@ Partial Public Class frmMaster
         SaveFilebutton.RestoreDirectory = True
 
         If SaveFilebutton.ShowDialog = Windows.Forms.DialogResult.OK Then
-            ' The list file is packed first. Because Shell does not wait, the loop polls until the
-            ' archive exists before adding the voice folder.
+            ' The list file is packed first. Zip waits for 7z, so an archive that does not exist
+            ' here was not made, and the voice folder is not added.
             Zip("", LocVoice, SaveFilebutton.FileName)
             TimerManual(dutyCycle1s * 2000)
             Do
@@ -225,6 +226,8 @@ Partial Public Class frmMaster
                     Exit Do
                 Else
                     TimerManual(dutyCycle1s * 200)
+                    MsgBox("Gagal membuat file paket suara " & SaveFilebutton.FileName, MsgBoxStyle.Critical, CaptionApp)
+                    Exit Do
                 End If
             Loop
 

@@ -362,7 +362,8 @@ Partial Public Class frmMaster
         Next
 
 
-        ' Second pass: copies again any entry whose temp file is not on the card.
+        ' Second pass: copies again any entry whose temp file is not on the card and whose
+        ' numbered file exists.
         For i = 0 To UBound(lineVoiceArray)
             UpdatePicProgress(i, UBound(lineVoiceArray) - 1, 0)
 
@@ -371,7 +372,7 @@ Partial Public Class frmMaster
             If UBound(baseLineVoiceArray) >= 5 Then
                 addrAd4AfterConverted = LocDirVoice & "0" & baseLineVoiceArray(0) & ".ad4"
                 addrSaved = microsdDrive & "temp_0" & baseLineVoiceArray(0) & ".ad4"
-                If Not File.Exists(addrSaved) Then
+                If Not File.Exists(addrSaved) And File.Exists(addrAd4AfterConverted) Then
 
                     Debug.Print("not exist : " & addrAd4AfterConverted & "--" & i)
                     File.Copy(addrAd4AfterConverted, addrSaved, True)
@@ -410,12 +411,12 @@ Partial Public Class frmMaster
 
     ''' <summary>
     ''' Builds and runs a batch file that calls AD4CONVERTER on voice\nameVoice and redirects
-    ''' its output to LocAd4ConverterRes. It returns that output text, and the caller treats an
-    ''' empty first line as success.
+    ''' its output to LocAd4ConverterRes, then waits until the batch has ended. It returns that
+    ''' output text, and the caller treats an empty first line as success.
     ''' </summary>
     Public Function ConvertAd42Wav(ByVal addrVoice As String, ByVal nameVoice As String) As String
         Dim nameVoiceToSaved As String = "voice\" & nameVoice
-        Dim txt As String = "AD4CONVERTER -E4 " & QuoteConverterArgument(nameVoiceToSaved, True) & " > " & LocAd4ConverterRes
+        Dim txt As String = "AD4CONVERTER -E4 " & QuoteConverterArgument(nameVoiceToSaved, True) & " > " & QuoteConverterArgument(LocAd4ConverterRes, True)
         Dim addrAd4AfterConverted = LocDirVoice & nameVoice
         Dim AddrVoiceSavedAfterConverted As String = LocDirVoice & anString.GetStringBeforeChar(LCase(nameVoice), ".wav") & ".AD4"
         Dim i As Long
@@ -459,23 +460,23 @@ Partial Public Class frmMaster
             Next
         End If
         '-----------------------EXECUTE BAT FILE FOR CONVERT------------------
-        Shell(LocAd4ConverterBat, AppWinStyle.Hide)
+        Dim idKonversi As Integer = Shell(LocAd4ConverterBat, AppWinStyle.Hide)
 
 
         '------------------------CHECKING FILE RESULT------------------
-        While Not File.Exists(LocAd4ConverterRes)
-        End While
-
-
-        For i = 0 To 100000000
-        Next
+        ' The result and AD4 files are complete once the batch has ended. A batch that has already
+        ' ended is no longer listed.
+        Try
+            Process.GetProcessById(idKonversi).WaitForExit()
+        Catch ex As ArgumentException
+        End Try
 
         '------------------------CHECK IF FILE AD4 EXIST--------------------
         If File.Exists(AddrVoiceSavedAfterConverted) Then
             Dim sizeFile As New FileInfo(AddrVoiceSavedAfterConverted)
             Dim lSizeFileAd4 As Long = sizeFile.Length
             ' Output of 0 or 1 bytes counts as empty. The size is read up to 101 more times,
-            ' and the file is deleted if it never grows.
+            ' and the file is deleted if it has not grown by the last read.
             If lSizeFileAd4 > 1 Then
 
             Else
@@ -488,7 +489,7 @@ Partial Public Class frmMaster
                     End If
                 Next
 
-                If i > 99 Then
+                If lSizeFileAd4 <= 1 Then
                     Do
                         Try
                             File.Delete(AddrVoiceSavedAfterConverted)
@@ -536,6 +537,7 @@ Partial Public Class frmMaster
                 OutPut = stream.ReadToEnd()
             End Using
             pro.WaitForExit()
+            pro.Dispose()
             KonversiFile = OutPut
 
             If File.Exists(AddrVoiceSavedAfterConverted) Then

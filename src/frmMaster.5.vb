@@ -148,6 +148,7 @@ Partial Public Class frmMaster
 
         Dim sdata1 As String
 
+        PortNumber = 0
         Try
             searcher = New ManagementObjectSearcher("root\cimv2", "SELECT * FROM Win32_PnPEntity WHERE ConfigManagerErrorCode = 0")
             Dim find1 As Boolean
@@ -207,6 +208,7 @@ Partial Public Class frmMaster
         Dim sport As ManagementObject, proc As ManagementObject
         Dim aa As ManagementException
 
+        PortNumber = 0
         Try
             searcher = New ManagementObjectSearcher("root\cimv2", "SELECT * FROM Win32_PnPEntity WHERE ConfigManagerErrorCode = 0")
             Dim find1 As Boolean
@@ -501,7 +503,7 @@ Partial Public Class frmMaster
                 sLocIconApp = LocAppPath + "setapp\icon.ico"
                 If File.Exists(sLocIconApp) = True Then
                     PictureBox3.ImageLocation = sLocIconApp
-                    Notify.Icon = Icon
+                    Notify.Icon = New System.Drawing.Icon(sLocIconApp)
                 End If
             End If
         End If

@@ -90,13 +90,13 @@ Partial Public Class frmMaster
     ''' then passed to TimerManual.
     ''' </summary>
     Private Sub UpdatePicProgress(ByVal valnow As Long, ByVal valmax As Long, ByVal valwait As Long)
-        Dim pmax As Long = valmax
-        ' valmax must not be zero, because Me.Width / 0 is infinite and the Integer conversion
-        ' throws. Example: a width of 800 and valmax 64 give 12.5, which rounds to 12, so the bar
-        ' reaches 768 pixels at step 64.
+        ' A valmax below 1 (a list of one or two lines) counts as 1, because Me.Width / 0 is
+        ' infinite and the Integer conversion throws. Example: a width of 800 and valmax 64 give
+        ' 12.5, which rounds to 12, so the bar reaches 768 pixels at step 64.
+        Dim pmax As Long = Math.Max(valmax, 1)
         Dim pscale As Integer = CType(Me.Width / pmax, Integer)
         picProgress.Width = CType(valnow * pscale, Integer)
-        progbar.Maximum = CType(valmax, Integer)
+        progbar.Maximum = CType(pmax, Integer)
         progbar.Value = CType(valnow, Integer)
         If valwait > 0 Then TimerManual(valwait)
 
@@ -460,9 +460,9 @@ Partial Public Class frmMaster
                     & " 0" & Mid(tbSchedule.Items(r_baris).SubItems(2).Text, 1, 1) & " " & Mid(tbSchedule.Items(r_baris).SubItems(2).Text, 2, 2)
                 counterdowntime = 0
                 For counterbantu = 0 To tbSchedule.Items.Count - 1
-                    ' The search stops at index 61 so the look-ahead at counterbantu + 1 stays
-                    ' inside a 64-row list.
-                    If ((counterbantu + 1) < 63) Then
+                    ' The search covers all 64 rows. The look-ahead at counterbantu + 1 runs only
+                    ' for rows before index 63, so it stays inside a 64-row list.
+                    If (counterbantu < 64) Then
                         '>> cek apakah di bawahnya ada garis ganda maka ada downtime ganda.
                         If tbSchedule.Items(r_baris).SubItems(0).Text = tbSchedule.Items(counterbantu).SubItems(0).Text And InStr("x" & tbSchedule.Items(counterbantu).SubItems(1).Text, "--") = 0 Then
                             ' A row at index 63 or later always gets " 01".
@@ -550,7 +550,7 @@ Partial Public Class frmMaster
                     & " 0" & Mid(tbSchedule.Items(r_baris).SubItems(2).Text, 1, 1) & " " & Mid(tbSchedule.Items(r_baris).SubItems(2).Text, 2, 2)
                 counterdowntime = 0
                 For counterbantu = 0 To tbSchedule.Items.Count - 1
-                    If ((counterbantu + 1) < 63) Then
+                    If (counterbantu < 64) Then
                         '>> cek apakah di bawahnya ada garis ganda maka ada downtime ganda.
                         If tbSchedule.Items(r_baris).SubItems(0).Text = tbSchedule.Items(counterbantu).SubItems(0).Text And InStr("x" & tbSchedule.Items(counterbantu).SubItems(1).Text, "--") = 0 Then
                             If r_baris < 63 Then

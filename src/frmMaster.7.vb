@@ -274,7 +274,7 @@ Partial Public Class frmMaster
         Dim result As Boolean = False
         Dim value As String = ""
         Dim regkey As Microsoft.Win32.RegistryKey
-        regkey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", True)
+        regkey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\Windows\CurrentVersion\Run", False)
         value = regkey.GetValue("Cylano G-Series", "")
         If value <> "" Then
             result = True

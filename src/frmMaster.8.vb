@@ -293,12 +293,13 @@ Partial Public Class frmMaster
 
         If incEntry = "" Then
             bufferSerialKosong += 1
-            ' The counter is reset only after a translation, not by a non-empty read. A reply is
-            ' therefore processed on the tenth empty tick since the last translation, whether or
-            ' not those ticks were consecutive.
+            ' The counter is reset by a translation and by a non-empty read. A reply is therefore
+            ' processed on the tenth consecutive empty tick after its last data.
             If bufferSerialKosong >= 10 Then Call translateSerial() : bufferSerialKosong = 0
 
 
+        Else
+            bufferSerialKosong = 0
         End If
 
     End Sub
@@ -313,12 +314,11 @@ Partial Public Class frmMaster
         bufferSerialTemp = bufferSerialCommand
         If bufferSerialCommand = "" Then Exit Sub
         Me.SerialDataInput = FormatDateTime(Now, DateFormat.LongTime) & vbCrLf & "-----------------------------" & vbCrLf & bufferSerialCommand & vbCrLf & "-----------------------------" & vbCrLf & vbCrLf & Me.SerialDataInput
-        ' On every 201st translation the buffered reply is discarded before it is matched, and the
-        ' count starts again at zero.
+        ' On every 201st translation the count starts again at zero. The reply itself is still
+        ' matched below.
         If bufferSerialFold < 200 Then
             bufferSerialFold += 1
         Else
-            bufferSerialCommand = ""
             bufferSerialFold = 0
         End If
 
@@ -440,7 +440,6 @@ Partial Public Class frmMaster
             If bufferSerialFold < 200 Then
                 bufferSerialFold += 1
             Else
-                bufferSerialCommand = ""
                 bufferSerialFold = 0
             End If
 

@@ -37,7 +37,7 @@ Partial Public Class frmMaster
                 If dlines(i) <> "" Then
                     splines = Split(dlines(i), " ")
 
-                    If UBound(splines, 1) >= 4 Then
+                    If UBound(splines, 1) >= 6 Then
                         If data = "" Then
                             data = "0" & tujuan & " " & splines(1) & " " & splines(2) & " " & splines(3) & " " & splines(4) & " " & splines(5) & " " & splines(6)
                         Else
@@ -67,12 +67,13 @@ Partial Public Class frmMaster
             For j = 1 To 7
                 If j <> hari Then
                     data = ""
+                    DontCopy = ""
                     For i = 0 To UBound(dlines, 1)
                         UpdatePicProgress(i, UBound(dlines, 1) - 1, 500)
                         If dlines(i) <> "" Then
                             splines = Split(dlines(i), " ")
 
-                            If UBound(splines, 1) >= 4 Then
+                            If UBound(splines, 1) >= 6 Then
                                 If DontCopy <> splines(1) Then
                                     DontCopy = splines(1)
                                     If data = "" Then
@@ -243,7 +244,7 @@ Partial Public Class frmMaster
 
             For indexer = 0 To tbSchedule.Items.Count - 1
                 If tbSchedule.Items(indexer).SubItems(0).Text = tbSchedule.SelectedItems(0).SubItems(0).Text Then
-                    If indexer < 63 Then
+                    If indexer < tbSchedule.Items.Count - 1 Then
                         If InStr("x" & tbSchedule.Items(indexer + 1).SubItems(1).Text, "--") > 0 Then
                             CommandString = CommandString & " " & "01"
                         Else
@@ -291,7 +292,7 @@ Partial Public Class frmMaster
             z1 = New System.Net.WebClient().DownloadString(tmp)
             If z1 <> "" Then
                 If Val(z1) > 0 Then
-                    If CDbl(z1) <> VersiFirmware Then
+                    If Val(z1) <> VersiFirmware Then
                         ' download file ini versioning
                         tmp2 = "http://updates.example/infofirmware.php?s=" & AppSeries & "&f=" & VersiFirmware
 
@@ -299,7 +300,7 @@ Partial Public Class frmMaster
                         tz = New System.Net.WebClient().DownloadString(tmp2)
 
                         MsgBox("Terdapat firmware baru cylano, update firmware anda", MsgBoxStyle.Information, CaptionApp)
-                        tmp = "http://updates.example/download.php?s=" & AppSeries & "&f=" & z1
+                        tmp = "https://updates.example/download.php?s=" & AppSeries & "&f=" & z1
                         LinkAppUpdate = tmp
 
                         vers = Split(tz, ";")

@@ -30,6 +30,7 @@ Public Class frmTerminal
             txSerialOut.Text = ""
         ElseIf txSerialOut.Text = "xCLEARx" Then
             frmMaster.SerialDataInput = ""
+            txSerialOut.Text = ""
         End If
     End Sub
 End Class

@@ -46,7 +46,7 @@ Public Class frmUpdateFirmwareManual
         End If
 
         Me.Close()
-        Dim url As String = "http://updates.example/download.php?s=" & frmMaster.AppSeries & "&f=" & strVersi
+        Dim url As String = "https://updates.example/download.php?s=" & frmMaster.AppSeries & "&f=" & strVersi
         frmMaster.VersiFirmware = strVersi
         frmMaster.DownloadNewFirmware(url)
 

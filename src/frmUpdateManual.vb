@@ -36,7 +36,7 @@ Public Class frmUpdateManual
         End If
 
         Me.Close()
-        Dim url As String = "http://updates.example/download.php?s=" & frmMaster.AppSeries & "&v=" & strVersi
+        Dim url As String = "https://updates.example/download.php?s=" & frmMaster.AppSeries & "&v=" & strVersi
         frmMaster.DownloadNewVersion(url)
     End Sub
 

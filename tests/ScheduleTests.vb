@@ -72,6 +72,15 @@ Public Class ScheduleTests
             Assert.Equal(Format(hari, "00") & " 01 06 -- -- -- --", Baris(m, hari)(0))
             Assert.Equal(64, Baris(m, hari).Length)
         Next
+
+        ' Baris enam kolom dilewati, penggandaan tidak berhenti.
+        Dim b() As String = Baris(m, 2)
+        b(63) = "02 64 -- -- -- --"
+        File.WriteAllText(m.LocJadwal_2, String.Join(vbCrLf, b))
+        Panggil(m, "CopyJadwal", 2, 5)
+        Assert.Equal(63, Baris(m, 5).Length)
+        Panggil(m, "CopyJadwal", 2, 0)
+        Assert.Equal(63, Baris(m, 7).Length)
     End Sub
 
     <Fact>

@@ -34,6 +34,11 @@ Public Class SerialTests
         Assert.Equal(10000, Ambil(m, "bufferIndexHexSchedule"))
         Assert.Equal(-9999, m.picWaitSchedule.Left)
         Assert.Contains("gagal tersimpan", m.Notify.BalloonTipText)
+
+        ' Balasan ke-201 tetap dicocokkan.
+        Isi(m, "bufferSerialFold", 200)
+        Balasan(m, "SSC OK" & vbCrLf, "SSC OK")
+        Assert.Equal(1, Ambil(m, "bufferFlagSSC"))
     End Sub
 
     <Fact>
@@ -89,10 +94,24 @@ Public Class SerialTests
     Public Sub PortBelTidakDitemukan()
         Dim m As frmMaster = MasterBaru(FolderBaru())
         m.DriverName = "USB-SERIAL CH340"
+        ' Port dari pencarian sebelumnya, perangkat sudah dicabut.
+        m.PortNumber = 5
         Panggil(m, "PortChoise")
         Assert.Equal(0, m.PortNumber)
         Assert.StartsWith("Perangkat bel tidak ditemukan", m.Notify.BalloonTipText)
+        m.PortNumber = 5
         Assert.False(Panggil(m, "PortCheck"))
+    End Sub
+
+    <Fact>
+    Public Sub TulisBarisTerakhirDaftarPendek()
+        Dim m As frmMaster = MasterBaru(FolderBaru())
+        Dim handle As IntPtr = m.tbSchedule.Handle
+        m.tbSchedule.Items.Add("01").SubItems.AddRange({"07:05:00", "012"})
+        m.tbSchedule.Items.Add("02").SubItems.AddRange({"08:00:00", "001"})
+        m.tbSchedule.Items(1).Selected = True
+        Panggil(m, "TulisToolStripMenuItem_Click", Nothing, EventArgs.Empty)
+        Assert.Equal("SSC OK", Ambil(m, "bufferSerialCompare"))
     End Sub
 
     <Fact>

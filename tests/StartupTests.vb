@@ -57,6 +57,8 @@ Public Class StartupTests
         f.LocInstaller64 = m.LocAppPath & "driver/tidakada.exe"
         DenganPesan(Sub() f.Show(), DialogResult.No)
         Assert.Contains("-bit", f.Label1.Text)
+        ' Tanpa WMI arsitektur OS tetap terbaca, bukan pesan kesalahannya.
+        Assert.Equal(f.getWMIInfo("OSArchitecture", "Win32_OperatingSystem"), f.getWMIInfo("OSArchitecture", "Win32_Tidakada"))
         DenganPesan(Sub() f.btnInstal.PerformClick())
         Assert.Equal("USB-SERIAL CH340", m.DriverName)
         Assert.Contains("dv:USB-SERIAL CH340" & vbCrLf, File.ReadAllText(m.LocConfig))

@@ -117,13 +117,18 @@ Public Class VoiceTests
     <Fact>
     Public Sub PaketSuaraSetupBerisiDuaSuara()
         Dim m As frmMaster = MasterBaru(FolderBaru())
+        ' Setup aplikasi yang tertinggal: jawaban NO menghapusnya dan aplikasi tetap berjalan.
+        File.WriteAllText(m.LocFileUpdateSetup, "x")
+        File.WriteAllText(m.LocFileUpdateSetupMSI, "x")
         Dim asal As String = Directory.GetCurrentDirectory()
         Try
             Directory.SetCurrentDirectory(m.LocAppPath)
-            m.UnZip(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "setup", "paket_suara.zip"))
+            Dim pesan = DenganPesan(Sub() m.UnZip(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "setup", "paket_suara.zip")), DialogResult.No)
+            Assert.Single(pesan)
         Finally
             Directory.SetCurrentDirectory(asal)
         End Try
+        Assert.False(File.Exists(m.LocFileUpdateSetup))
         Panggil(m, "radMenuListSuara_Click", Nothing, EventArgs.Empty)
         Assert.Equal(2, m.tbVoice.Items.Count)
         For Each baris As ListViewItem In m.tbVoice.Items
@@ -152,6 +157,38 @@ Public Class VoiceTests
         Assert.StartsWith("003;1;16044;hilang.wav;Error: file not found", b(2))
         Assert.DoesNotContain(vbLf, b(2))
         Assert.False(Panggil(m, "UpdateSoundListKonversi"))
+    End Sub
+
+    ' Kartu microSD di folder sementara: file unik berukuran 100 byte, hanya suara 001 yang berkas AD4-nya ada.
+    Private Function MasterKartu() As frmMaster
+        Dim m As frmMaster = MasterSuara()
+        Dim handle As IntPtr = m.tbKonversi.Handle
+        Dim kartu As String = FolderBaru()
+        Isi(m, "microsdDrive", kartu)
+        Isi(m, "microsdFileUnik", kartu & "unik.bse")
+        File.WriteAllText(kartu & "unik.bse", m.anEncode.EnHexMirror("size:100" & vbCrLf))
+        File.WriteAllBytes(m.LocDirVoice & "0001.ad4", New Byte(59) {})
+        Panggil(m, "UpdateSoundListKonversi")
+        Return m
+    End Function
+
+    <Fact>
+    Public Sub SimpanKeMicroSDMelewatiSuaraTanpaAd4()
+        Dim m As frmMaster = MasterKartu()
+        Panggil(m, "SaveAllKonversiFiles")
+        Dim kartu As String = CStr(Ambil(m, "microsdDrive"))
+        Assert.Equal(60, New FileInfo(kartu & "0001.ad4").Length)
+        Assert.False(File.Exists(kartu & "0002.ad4"))
+    End Sub
+
+    <Fact>
+    Public Sub MicroSDPenuhTidakDapatDisimpan()
+        Dim m As frmMaster = MasterKartu()
+        File.WriteAllBytes(m.LocDirVoice & "0002.ad4", New Byte(59) {})
+        m.btnKonversiSimpan.Enabled = True
+        Dim pesan = DenganPesan(Sub() Panggil(m, "HitungSisaMemoriMicroSD"))
+        Assert.Equal({"MicroSD tidak dapat memuat semua daftar suara yang dibuat"}, pesan)
+        Assert.False(m.btnKonversiSimpan.Enabled)
     End Sub
 
     <Fact>

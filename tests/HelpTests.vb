@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Xunit
 
-' Issue 6: bantuan dan panel informasi.
+' Bantuan dan panel informasi.
 Public Class HelpTests
 
     ' Berkas bantuan yang dikirim bersama program, dari folder keluaran.

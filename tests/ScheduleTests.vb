@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Windows.Forms
 Imports Xunit
 
-' Issue 4: editor jadwal dan bel dari PC.
+' Editor jadwal dan bel dari PC.
 Public Class ScheduleTests
 
     Private Function MasterJadwal() As frmMaster

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Xunit
 
-' Issue 7: protokol perangkat bel lewat kode program.
+' Protokol perangkat bel lewat kode program.
 Public Class SerialTests
 
     Private Sub Balasan(ByVal m As frmMaster, ByVal teks As String, ByVal ditunggu As String)

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Xunit
 
-' Issue 2: pengaturan dan lisensi seperti dibaca frmMaster saat mulai.
+' Pengaturan dan lisensi seperti dibaca frmMaster saat mulai.
 Public Class StartTests
 
     <Fact>

@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Windows.Forms
 Imports Xunit
 
-' Issue 3: langkah mulai dan menu admin yang berjalan tanpa dialog.
+' Langkah mulai dan menu admin yang berjalan tanpa dialog.
 Public Class StartupTests
 
     Private Function MasterTampil(ByVal folder As String) As frmMaster

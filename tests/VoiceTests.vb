@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Windows.Forms
 Imports Xunit
 
-' Issue 5: daftar suara, paket suara dan konversi.
+' Daftar suara, paket suara dan konversi.
 Public Class VoiceTests
 
     Private Shared Sub TulisWav(ByVal lokasi As String, ByVal detik As Integer)

@@ -11,15 +11,15 @@ Imports System.Management
 
 
 Public Class frmInstalDriver
-    Public LocAppPath As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString
-    Public LocInstaller As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString & "driver\dp-chooser.exe"
-    Public LocInstaller64 As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString & "driver\DRVSETUP64.exe"
-    Public LocInstaller32 As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString & "driver\SETUP.EXE"
-    Public LocGIFHTML As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString & "help\instal_driver.html"
-    Public LocSignature As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString & "driver\ftdiport.inf"
-    Public LocSignatureFTDI As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString & "driver\ftdiport.inf"
-    Public LocSignatureCH40 As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString & "driver\CH341SER.INF"
-    Public LocSignatureCH4064 As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString & "driver\CH341SER.INF"
+    Public LocAppPath As String = System.AppDomain.CurrentDomain.BaseDirectory
+    Public LocInstaller As String = System.AppDomain.CurrentDomain.BaseDirectory & "driver\dp-chooser.exe"
+    Public LocInstaller64 As String = System.AppDomain.CurrentDomain.BaseDirectory & "driver\DRVSETUP64.exe"
+    Public LocInstaller32 As String = System.AppDomain.CurrentDomain.BaseDirectory & "driver\SETUP.EXE"
+    Public LocGIFHTML As String = System.AppDomain.CurrentDomain.BaseDirectory & "help\instal_driver.html"
+    Public LocSignature As String = System.AppDomain.CurrentDomain.BaseDirectory & "driver\ftdiport.inf"
+    Public LocSignatureFTDI As String = System.AppDomain.CurrentDomain.BaseDirectory & "driver\ftdiport.inf"
+    Public LocSignatureCH40 As String = System.AppDomain.CurrentDomain.BaseDirectory & "driver\CH341SER.INF"
+    Public LocSignatureCH4064 As String = System.AppDomain.CurrentDomain.BaseDirectory & "driver\CH341SER.INF"
     Public UniqChar As String = ""
 
     Public Function getWMIInfo(ByVal wmiObjectInfo As String, ByVal wmiRelativePath As String) As String

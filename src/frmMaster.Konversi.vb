@@ -86,7 +86,7 @@ Partial Public Class frmMaster
                         End If
                     Else
 
-                        hasilKonversi = ConvertAd42Wav(baseLineVoiceArray(0), baseLineVoiceArray(3))
+                        hasilKonversi = ConvertWav2Ad4(baseLineVoiceArray(0), baseLineVoiceArray(3))
                         hasilKonversi = anString.GetStringBeforeChar(hasilKonversi, vbNewLine)
                         Application.DoEvents()
                         ' The converter's first output line is empty on success. Any other
@@ -255,7 +255,7 @@ Partial Public Class frmMaster
                         ' The run stops when the total would pass the bar's Maximum. Example:
                         ' value 900 plus a 200-byte file gives 1100, which exceeds a maximum
                         ' of 1000.
-                        lSizeFileAD4 = CLng(pbKonversi.Value + rSizeFileAD4)
+                        lSizeFileAD4 = pbKonversi.Value + rSizeFileAD4
                         Application.DoEvents()
                         If lSizeFileAD4 <= pbKonversi.Maximum Then
                             pbKonversi.Value = CInt(lSizeFileAD4)
@@ -414,7 +414,7 @@ Partial Public Class frmMaster
     ''' its output to LocAd4ConverterRes, then waits until the batch has ended. It returns that
     ''' output text, and the caller treats an empty first line as success.
     ''' </summary>
-    Public Function ConvertAd42Wav(ByVal addrVoice As String, ByVal nameVoice As String) As String
+    Public Function ConvertWav2Ad4(ByVal addrVoice As String, ByVal nameVoice As String) As String
         Dim nameVoiceToSaved As String = "voice\" & nameVoice
         Dim txt As String = "AD4CONVERTER -E4 " & QuoteConverterArgument(nameVoiceToSaved, True) & " > " & QuoteConverterArgument(LocAd4ConverterRes, True)
         Dim addrAd4AfterConverted = LocDirVoice & nameVoice

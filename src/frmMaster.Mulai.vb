@@ -340,7 +340,7 @@ Partial Public Class frmMaster
             UnZip(LocFileUpdate)
             MsgBox("Tunggu ekstraksi zip selesai lalu restart aplikasi untuk mengaplikasikan update terbaru", MsgBoxStyle.Information, "Update Aplikasi")
             My.Computer.FileSystem.CopyFile(LocFileUpdate, LocFileUpdatex)
-            Dim srcFileName As String = AppDomain.CurrentDomain.BaseDirectory.ToString & GetFileNameFromPath(Application.ExecutablePath)
+            Dim srcFileName As String = AppDomain.CurrentDomain.BaseDirectory & GetFileNameFromPath(Application.ExecutablePath)
             Dim pathBackupUpdate As String = LocAppPath & "backup_update_" & Now.Year & Format(Now.Month, "00") & Format(Now.Day, "00") & Format(Now.Hour, "00") & Format(Now.Minute, "00")
             Dim pathBackupApp As String = LocAppPath & "backup_app_" & Now.Year & Format(Now.Month, "00") & Format(Now.Day, "00") & Format(Now.Hour, "00") & Format(Now.Minute, "00")
             My.Computer.FileSystem.CopyFile(LocFileUpdate, pathBackupUpdate)
@@ -351,7 +351,7 @@ Partial Public Class frmMaster
         If My.Computer.FileSystem.FileExists(LocFileManualUpdate) Then
             ' The updater is the executable name prefixed with "R" in the same folder. For example
             ' app.exe becomes Rapp.exe. It is started hidden and this instance exits.
-            Dim updateFilename As String = AppDomain.CurrentDomain.BaseDirectory.ToString & "R" & GetFileNameFromPath(Application.ExecutablePath)
+            Dim updateFilename As String = AppDomain.CurrentDomain.BaseDirectory & "R" & GetFileNameFromPath(Application.ExecutablePath)
             If My.Computer.FileSystem.FileExists(updateFilename) Then
                 Shell(updateFilename, AppWinStyle.Hide)
                 End

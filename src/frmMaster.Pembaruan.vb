@@ -103,8 +103,7 @@ Partial Public Class frmMaster
                                     DownloadNewFirmware(LinkAppUpdate)
                                 Else
                                     If infoFirmw <> "" Then
-                                        Dim versifirmware = infoFirmw.ToString
-                                        currentLine = Split(versifirmware, ";")
+                                        currentLine = Split(infoFirmw, ";")
                                         lstVersion.Items.Clear()
                                         For i = 0 To UBound(currentLine)
                                             If currentLine(i).Length > 3 Then
@@ -447,11 +446,11 @@ Partial Public Class frmMaster
         End Select
         LoadJadwal(HariTerpilih)
     End Sub
-    Private Sub MainkanToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbVoice.MouseDoubleClick
-        Dim itemskiru As Integer
+    Private Sub tbVoice_MouseDoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbVoice.MouseDoubleClick
+        Dim jumlahTerpilih As Integer
         Dim fileVoice As String
-        itemskiru = tbVoice.SelectedItems.Count
-        If itemskiru = 1 Then
+        jumlahTerpilih = tbVoice.SelectedItems.Count
+        If jumlahTerpilih = 1 Then
             fileVoice = LocDirVoice & tbVoice.SelectedItems(0).SubItems(3).Text
             wmp.URL = fileVoice
         End If
@@ -473,21 +472,21 @@ Partial Public Class frmMaster
 
 
     Private Sub KonversiFileToolStripMenuItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles KonversiFileToolStripMenuItem.Click
-        Dim itemskiru As Integer
+        Dim jumlahTerpilih As Integer
         Dim sAddrStr As String = ""
         Dim sAddr As String
         Dim sFileName As String
-        itemskiru = tbKonversi.SelectedItems.Count
-        If itemskiru = 1 Then
+        jumlahTerpilih = tbKonversi.SelectedItems.Count
+        If jumlahTerpilih = 1 Then
             silentLoadingMicroSD = True
             sAddrStr = "0" & tbKonversi.SelectedItems(0).SubItems(0).Text
             sAddr = tbKonversi.SelectedItems(0).SubItems(0).Text
             sFileName = tbKonversi.SelectedItems(0).SubItems(3).Text
-            Dim fileWav As String, fileAD4 As String
-            fileWav = LocDirVoice & anString.GetStringBeforeChar(LCase(tbKonversi.SelectedItems(0).SubItems(3).Text), ".wav") & ".AD4"
+            Dim fileHasilKonversi As String, fileAD4 As String
+            fileHasilKonversi = LocDirVoice & anString.GetStringBeforeChar(LCase(tbKonversi.SelectedItems(0).SubItems(3).Text), ".wav") & ".AD4"
             fileAD4 = LocDirVoice & sAddrStr & ".ad4"
             Dim hasil As String
-            hasil = ConvertAd42Wav(sAddrStr, sFileName)
+            hasil = ConvertWav2Ad4(sAddrStr, sFileName)
             hasil = anString.GetStringBeforeChar(hasil, vbCrLf)
             Application.DoEvents()
             If hasil = "" Then
@@ -495,19 +494,19 @@ Partial Public Class frmMaster
                     File.Delete(fileAD4)
                 End If
 
-                If File.Exists(fileWav) Then
+                If File.Exists(fileHasilKonversi) Then
                     SetStatusFromAddr(sAddr, "Telah Dikonversi")
                     Dim t As Int64
                     While True
                         If Not File.Exists(fileAD4) Then
-                            File.Copy(fileWav, fileAD4)
+                            File.Copy(fileHasilKonversi, fileAD4)
                             Application.DoEvents()
                         Else
                             Dim copiedFile As New FileInfo(fileAD4)
                             Dim copiedBytes As Int64 = copiedFile.Length
                             If copiedBytes <= 0 Then
                                 File.Delete(fileAD4)
-                                File.Copy(fileWav, fileAD4)
+                                File.Copy(fileHasilKonversi, fileAD4)
                                 Application.DoEvents()
                             Else
                                 Exit While
@@ -516,24 +515,24 @@ Partial Public Class frmMaster
                         t += 1
                         If t = 30000000 Then
                             SetStatusFromAddr(sAddr, "Belum Dikonversi")
-                            MsgBox("Gagal mengkonversi file (" & fileWav & ")", MsgBoxStyle.Critical, CaptionApp)
+                            MsgBox("Gagal mengkonversi file (" & fileHasilKonversi & ")", MsgBoxStyle.Critical, CaptionApp)
                             Exit Sub
                         End If
                     End While
                     t = 0
                     While True
                         Try
-                            File.Delete(fileWav)
+                            File.Delete(fileHasilKonversi)
                         Catch ex As Exception
                             t += 1
                             If t >= 10000 Then
                                 SetStatusFromAddr(sAddr, "Belum Dikonversi")
-                                MsgBox("Gagal menghapus file (" & fileWav & ")", MsgBoxStyle.Critical, CaptionApp)
+                                MsgBox("Gagal menghapus file (" & fileHasilKonversi & ")", MsgBoxStyle.Critical, CaptionApp)
                                 Exit Sub
                             End If
 
                         End Try
-                        If Not File.Exists(fileWav) Then
+                        If Not File.Exists(fileHasilKonversi) Then
                             Exit While
                         End If
 
@@ -544,7 +543,7 @@ Partial Public Class frmMaster
                     bytes = f.Length
                     SetSizeAd4FromAddr(sAddr, bytes)
                 Else
-                    SetStatusFromAddr(sAddr, fileWav)
+                    SetStatusFromAddr(sAddr, fileHasilKonversi)
                 End If
             Else
                 SetStatusFromAddr(sAddr, hasil)

@@ -132,8 +132,6 @@ Partial Public Class frmMaster
 
     Public Sub SerialSendData(ByVal sdata As String)
         If serial.IsOpen Then
-            Dim cl As Color
-            cl = Color.FromName("SteelBlue")
             Me.serial.Write(sdata + vbCrLf)
         End If
     End Sub
@@ -144,7 +142,7 @@ Partial Public Class frmMaster
         Dim sName As String
         Dim searcher As ManagementObjectSearcher
         Dim sport As ManagementObject, proc As ManagementObject
-        Dim aa As ManagementException
+        Dim ex As ManagementException
 
         Dim sdata1 As String
 
@@ -181,8 +179,8 @@ Partial Public Class frmMaster
                     End If
                 Next
             End If
-        Catch aa
-            MessageBox.Show("An error occurred while querying for WMI data: " & aa.Message)
+        Catch ex
+            MessageBox.Show("An error occurred while querying for WMI data: " & ex.Message)
         End Try
 
         If PortNumber > 0 Then
@@ -206,7 +204,7 @@ Partial Public Class frmMaster
         Dim sName As String
         Dim searcher As ManagementObjectSearcher
         Dim sport As ManagementObject, proc As ManagementObject
-        Dim aa As ManagementException
+        Dim ex As ManagementException
 
         PortNumber = 0
         Try
@@ -241,7 +239,7 @@ Partial Public Class frmMaster
                     End If
                 Next
             End If
-        Catch aa
+        Catch ex
         End Try
 
         If PortNumber > 0 Then

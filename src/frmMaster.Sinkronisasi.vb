@@ -301,7 +301,7 @@ Partial Public Class frmMaster
     ''' </summary>
     Private Sub EmptySchedule()
         Dim indexrow As Integer
-        Dim stringhari As Integer = HariTerpilih
+        Dim indexhari As Integer = HariTerpilih
         Dim stringrow As String
         Dim stringhasil As String
 
@@ -309,7 +309,7 @@ Partial Public Class frmMaster
 
         For indexrow = 1 To 64
             UpdatePicProgress(indexrow, 64, 5000)
-            stringrow = Format(CType(stringhari, Integer), "00") & " " & Format(CType(indexrow, Integer), "00") & " -- -- -- -- --"
+            stringrow = Format(indexhari, "00") & " " & Format(indexrow, "00") & " -- -- -- -- --"
             If stringhasil = "" Then
                 stringhasil = stringrow
             Else
@@ -317,19 +317,19 @@ Partial Public Class frmMaster
             End If
         Next
 
-        If stringhari = 1 Then
+        If indexhari = 1 Then
             anString.SaveFilex(LocJadwal_1, stringhasil)
-        ElseIf stringhari = 2 Then
+        ElseIf indexhari = 2 Then
             anString.SaveFilex(LocJadwal_2, stringhasil)
-        ElseIf stringhari = 3 Then
+        ElseIf indexhari = 3 Then
             anString.SaveFilex(LocJadwal_3, stringhasil)
-        ElseIf stringhari = 4 Then
+        ElseIf indexhari = 4 Then
             anString.SaveFilex(LocJadwal_4, stringhasil)
-        ElseIf stringhari = 5 Then
+        ElseIf indexhari = 5 Then
             anString.SaveFilex(LocJadwal_5, stringhasil)
-        ElseIf stringhari = 6 Then
+        ElseIf indexhari = 6 Then
             anString.SaveFilex(LocJadwal_6, stringhasil)
-        ElseIf stringhari = 7 Then
+        ElseIf indexhari = 7 Then
             anString.SaveFilex(LocJadwal_7, stringhasil)
         End If
         Call LoadJadwal(HariTerpilih)
@@ -341,16 +341,16 @@ Partial Public Class frmMaster
     ''' </summary>
     Private Sub CreateDefaultJpo()
         Dim indexrow As Integer
-        Dim stringhari As Integer
+        Dim indexhari As Integer
 
         Dim stringrow As String
         Dim stringhasil As String
 
-        For stringhari = 1 To 7
+        For indexhari = 1 To 7
             stringhasil = ""
             For indexrow = 1 To 64
                 UpdatePicProgress(indexrow, 64, 5000)
-                stringrow = Format(CType(stringhari, Integer), "00") & " " & Format(CType(indexrow, Integer), "00") & " -- -- -- -- --"
+                stringrow = Format(indexhari, "00") & " " & Format(indexrow, "00") & " -- -- -- -- --"
                 If stringhasil = "" Then
                     stringhasil = stringrow
                 Else
@@ -358,19 +358,19 @@ Partial Public Class frmMaster
                 End If
             Next
 
-            If stringhari = 1 Then
+            If indexhari = 1 Then
                 anString.SaveFilex(LocJadwal_1, stringhasil)
-            ElseIf stringhari = 2 Then
+            ElseIf indexhari = 2 Then
                 anString.SaveFilex(LocJadwal_2, stringhasil)
-            ElseIf stringhari = 3 Then
+            ElseIf indexhari = 3 Then
                 anString.SaveFilex(LocJadwal_3, stringhasil)
-            ElseIf stringhari = 4 Then
+            ElseIf indexhari = 4 Then
                 anString.SaveFilex(LocJadwal_4, stringhasil)
-            ElseIf stringhari = 5 Then
+            ElseIf indexhari = 5 Then
                 anString.SaveFilex(LocJadwal_5, stringhasil)
-            ElseIf stringhari = 6 Then
+            ElseIf indexhari = 6 Then
                 anString.SaveFilex(LocJadwal_6, stringhasil)
-            ElseIf stringhari = 7 Then
+            ElseIf indexhari = 7 Then
                 anString.SaveFilex(LocJadwal_7, stringhasil)
             End If
         Next
@@ -449,7 +449,7 @@ Partial Public Class frmMaster
 
             ' Set before building commands because the command text below takes the day from
             ' HariTerpilih.
-            HariTerpilih = CType(r_hari, Integer)
+            HariTerpilih = r_hari
             LoadJadwal(r_hari)
 
             For r_baris = 0 To tbSchedule.Items.Count - 1
@@ -541,7 +541,7 @@ Partial Public Class frmMaster
 
         Do While (r_hari < 8)
 
-            HariTerpilih = CType(r_hari, Integer)
+            HariTerpilih = r_hari
             LoadJadwal(r_hari)
 
             For r_baris = 0 To tbSchedule.Items.Count - 1

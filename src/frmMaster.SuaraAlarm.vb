@@ -19,9 +19,9 @@ Partial Public Class frmMaster
         For i = 0 To tbKonversi.Items.Count - 1
             ' File names on disk are "0" followed by the row text, plus the SoundType extension.
             Dim nama_file_tmp As String = "0" + tbKonversi.Items(i).SubItems(0).Text
-            Dim LocInSew As String = LocDirVoice & nama_file_tmp & "." & SoundType
-            If System.IO.File.Exists(LocInSew) Then
-                Dim FI As New FileInfo(LocInSew)
+            Dim LocFileSuara As String = LocDirVoice & nama_file_tmp & "." & SoundType
+            If System.IO.File.Exists(LocFileSuara) Then
+                Dim FI As New FileInfo(LocFileSuara)
                 Dim FLg As Long = FI.Length
                 If FLg > 0 Then
                     Dim pbValTemp As Long = pbKonversi.Value + FLg
@@ -241,7 +241,7 @@ Partial Public Class frmMaster
         For Each textfile As String In Directory.GetFiles(LocDirVoice)
             ' The match is against the full path, case-insensitive. Any path containing "silent"
             ' is kept.
-            If InStr(LCase(textfile.ToString), "silent") = 0 Then
+            If InStr(LCase(textfile), "silent") = 0 Then
                 System.IO.File.Delete(textfile)
             End If
         Next
@@ -385,13 +385,13 @@ Partial Public Class frmMaster
 
     End Sub
 
-    Private Sub radMenuProdukDseries_Click(sender As Object, e As EventArgs) Handles radMenuProdukDseries4.Click
+    Private Sub radMenuProdukDseries4_Click(sender As Object, e As EventArgs) Handles radMenuProdukDseries4.Click
         Dim LinkShortcutProduk As String = "http://www.vendor.example/index.php?p=dseriesv4&ref=gseries&imei=" + ImeiProduk
 
         Process.Start(LinkShortcutProduk)
     End Sub
 
-    Private Sub radMenuProdukMseries_Click(sender As Object, e As EventArgs) Handles radMenuProdukDseries3.Click
+    Private Sub radMenuProdukDseries3_Click(sender As Object, e As EventArgs) Handles radMenuProdukDseries3.Click
         Dim LinkShortcutProduk As String = "http://www.vendor.example/index.php?p=dseriesv3&ref=gseries&imei=" + ImeiProduk
 
         Process.Start(LinkShortcutProduk)
@@ -403,7 +403,7 @@ Partial Public Class frmMaster
         Process.Start(LinkShortcutProduk)
     End Sub
 
-    Private Sub radMenuProdukUseries_Click(sender As Object, e As EventArgs) Handles radMenuProdukDseries2.Click
+    Private Sub radMenuProdukDseries2_Click(sender As Object, e As EventArgs) Handles radMenuProdukDseries2.Click
 
         Dim LinkShortcutProduk As String = "http://www.vendor.example/index.php?p=dseriesv2&ref=gseries&imei=" + ImeiProduk
 

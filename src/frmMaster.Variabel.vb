@@ -30,12 +30,12 @@ Partial Public Class frmMaster
 
 #Region " GLOBAL VARIABLE "
     'LOC
-    Public LocFeed As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "app_gseries_feed.dll"
+    Public LocFeed As String = System.AppDomain.CurrentDomain.BaseDirectory & "app_gseries_feed.dll"
     ''' <summary>
     ''' BaseDirectory already ends with a separator, so file names are appended directly.
     ''' </summary>
-    Public LocRate As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "app_gseries_rate.dll"
-    Public LocCount As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "app_gseries_count.dll"
+    Public LocRate As String = System.AppDomain.CurrentDomain.BaseDirectory & "app_gseries_rate.dll"
+    Public LocCount As String = System.AppDomain.CurrentDomain.BaseDirectory & "app_gseries_count.dll"
     ''' <summary>
     ''' SystemDirectory has no trailing separator, unlike BaseDirectory, so this path adds its own
     ''' backslash.
@@ -47,67 +47,64 @@ Partial Public Class frmMaster
     ''' directory, which need not be the application folder.
     ''' </summary>
     Public LocUnikMicroSD As String = "microsdbse.dll"
-    Public LocConfig As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "config.ini"
-    Public LocAd4Converter As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "AD4CONVERTER.EXE"
+    Public LocConfig As String = System.AppDomain.CurrentDomain.BaseDirectory & "config.ini"
+    Public LocAd4Converter As String = System.AppDomain.CurrentDomain.BaseDirectory & "AD4CONVERTER.EXE"
     ''' <summary>
     ''' Holds only a file name with no folder, like the name just below.
     ''' </summary>
     Public LocAd4ConverterBat As String = "convert.bat"
     Public LocAd4ConverterRes As String = "convert.temp"
-    Public LocBat As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "extract_app.bat"
-    Public LocExe As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "Cylano G-Series.exe"
-    Public LocAppPath As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString()
-    Public LocBse As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "schedule_all.bse"
-    Public LocHex As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "schedule_all.hex"
+    Public LocBat As String = System.AppDomain.CurrentDomain.BaseDirectory & "extract_app.bat"
+    Public LocExe As String = System.AppDomain.CurrentDomain.BaseDirectory & "Cylano G-Series.exe"
+    Public LocAppPath As String = System.AppDomain.CurrentDomain.BaseDirectory
+    Public LocBse As String = System.AppDomain.CurrentDomain.BaseDirectory & "schedule_all.bse"
+    Public LocHex As String = System.AppDomain.CurrentDomain.BaseDirectory & "schedule_all.hex"
     ''' <summary>
     ''' Indexes 1 to 7 follow the file suffixes in order: su, mo, tu, we, th, fr, sa.
     ''' </summary>
-    Public LocJadwal_1 As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "schedule_su.jpo.temp"
-    Public LocJadwal_2 As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "schedule_mo.jpo.temp"
-    Public LocJadwal_3 As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "schedule_tu.jpo.temp"
-    Public LocJadwal_4 As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "schedule_we.jpo.temp"
-    Public LocJadwal_5 As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "schedule_th.jpo.temp"
-    Public LocJadwal_6 As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "schedule_fr.jpo.temp"
-    Public LocJadwal_7 As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "schedule_sa.jpo.temp"
-    Public LocVoice As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "schedule_vo.jpo.temp"
-    Public LocHelp_Jadwal As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "help_sc.ini"
-    Public LocHelp_Suara As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "help_vo.ini"
-    Public LocHelp_Hardware As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "help_hw.ini"
-    Public LocHelp_Other As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "help_ot.ini"
+    Public LocJadwal_1 As String = System.AppDomain.CurrentDomain.BaseDirectory & "schedule_su.jpo.temp"
+    Public LocJadwal_2 As String = System.AppDomain.CurrentDomain.BaseDirectory & "schedule_mo.jpo.temp"
+    Public LocJadwal_3 As String = System.AppDomain.CurrentDomain.BaseDirectory & "schedule_tu.jpo.temp"
+    Public LocJadwal_4 As String = System.AppDomain.CurrentDomain.BaseDirectory & "schedule_we.jpo.temp"
+    Public LocJadwal_5 As String = System.AppDomain.CurrentDomain.BaseDirectory & "schedule_th.jpo.temp"
+    Public LocJadwal_6 As String = System.AppDomain.CurrentDomain.BaseDirectory & "schedule_fr.jpo.temp"
+    Public LocJadwal_7 As String = System.AppDomain.CurrentDomain.BaseDirectory & "schedule_sa.jpo.temp"
+    Public LocVoice As String = System.AppDomain.CurrentDomain.BaseDirectory & "schedule_vo.jpo.temp"
+    Public LocHelp_Jadwal As String = System.AppDomain.CurrentDomain.BaseDirectory & "help_sc.ini"
+    Public LocHelp_Suara As String = System.AppDomain.CurrentDomain.BaseDirectory & "help_vo.ini"
+    Public LocHelp_Hardware As String = System.AppDomain.CurrentDomain.BaseDirectory & "help_hw.ini"
+    Public LocHelp_Other As String = System.AppDomain.CurrentDomain.BaseDirectory & "help_ot.ini"
     ''' <summary>
     ''' Folder paths keep a trailing backslash so file names can be appended without a separator.
     ''' </summary>
-    Public LocDirHelp As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "help\"
-    Public LocDirVoice As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "voice\"
-    Public LocDirVoiceTemp As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "voicetemp\"
-    Public LocSilentVoice As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "voice\silent.wav"
-    Public LocBgInfoHardware As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "bghardware.dll"
-    Public LocBgInfoVersi As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "bgversion.dll"
-    Public LocBgInfoVoice As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "bgvoice.dll"
-    Public LocSetApp As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "setapp.dll"
-    Public LocBgInfoAuthor As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "bgauthor.dll"
-    Public LocUpdater As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "CylanoUpdater.exe"
-    Public LocUpdater2 As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "CylanoUpdater2.exe"
-    Public LocUpdater3 As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "CylanoUpdaterb.exe"
-    Public LocTempVoiceConvert As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "voiceconverter.temp"
-    Public LocFileVoicePack As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "bsevoicepack.zip"
-    Public LocConverterMp3 As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "converter\Mp3ToWav\MHAudioConverter.exe"
-    Public LocConverterMidi As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "converter\MidiToWav\MidiToWav.exe"
-    ''' <summary>
-    ''' In Visual Basic, ToString without parentheses is the same call as ToString().
-    ''' </summary>
-    Public avrdudeHex As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString & "firmware\firmware.hex"
-    Public avrdudeHexx As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString & "firmware\firmwarex.hex"
-    Public avrdudePort As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString & "firmware\comport.dll"
+    Public LocDirHelp As String = System.AppDomain.CurrentDomain.BaseDirectory & "help\"
+    Public LocDirVoice As String = System.AppDomain.CurrentDomain.BaseDirectory & "voice\"
+    Public LocDirVoiceTemp As String = System.AppDomain.CurrentDomain.BaseDirectory & "voicetemp\"
+    Public LocSilentVoice As String = System.AppDomain.CurrentDomain.BaseDirectory & "voice\silent.wav"
+    Public LocBgInfoHardware As String = System.AppDomain.CurrentDomain.BaseDirectory & "bghardware.dll"
+    Public LocBgInfoVersi As String = System.AppDomain.CurrentDomain.BaseDirectory & "bgversion.dll"
+    Public LocBgInfoVoice As String = System.AppDomain.CurrentDomain.BaseDirectory & "bgvoice.dll"
+    Public LocSetApp As String = System.AppDomain.CurrentDomain.BaseDirectory & "setapp.dll"
+    Public LocBgInfoAuthor As String = System.AppDomain.CurrentDomain.BaseDirectory & "bgauthor.dll"
+    Public LocUpdater As String = System.AppDomain.CurrentDomain.BaseDirectory & "CylanoUpdater.exe"
+    Public LocUpdater2 As String = System.AppDomain.CurrentDomain.BaseDirectory & "CylanoUpdater2.exe"
+    Public LocUpdater3 As String = System.AppDomain.CurrentDomain.BaseDirectory & "CylanoUpdaterb.exe"
+    Public LocTempVoiceConvert As String = System.AppDomain.CurrentDomain.BaseDirectory & "voiceconverter.temp"
+    Public LocFileVoicePack As String = System.AppDomain.CurrentDomain.BaseDirectory & "bsevoicepack.zip"
+    Public LocConverterMp3 As String = System.AppDomain.CurrentDomain.BaseDirectory & "converter\Mp3ToWav\MHAudioConverter.exe"
+    Public LocConverterMidi As String = System.AppDomain.CurrentDomain.BaseDirectory & "converter\MidiToWav\MidiToWav.exe"
+    Public avrdudeHex As String = System.AppDomain.CurrentDomain.BaseDirectory & "firmware\firmware.hex"
+    Public avrdudeHexx As String = System.AppDomain.CurrentDomain.BaseDirectory & "firmware\firmwarex.hex"
+    Public avrdudePort As String = System.AppDomain.CurrentDomain.BaseDirectory & "firmware\comport.dll"
 
 #End Region
 
     'UPDATE APLIKASI
-    Public LocFileManualUpdate As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "NewApp.exe"
-    Public LocFileUpdate As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "bseupdateappm.zip"
-    Public LocFileUpdatex As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "xbseupdateappm.zip"
-    Public LocFileUpdateSetup As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "setup.exe"
-    Public LocFileUpdateSetupMSI As String = System.AppDomain.CurrentDomain.BaseDirectory.ToString() & "SetupCylano.msi"
+    Public LocFileManualUpdate As String = System.AppDomain.CurrentDomain.BaseDirectory & "NewApp.exe"
+    Public LocFileUpdate As String = System.AppDomain.CurrentDomain.BaseDirectory & "bseupdateappm.zip"
+    Public LocFileUpdatex As String = System.AppDomain.CurrentDomain.BaseDirectory & "xbseupdateappm.zip"
+    Public LocFileUpdateSetup As String = System.AppDomain.CurrentDomain.BaseDirectory & "setup.exe"
+    Public LocFileUpdateSetupMSI As String = System.AppDomain.CurrentDomain.BaseDirectory & "SetupCylano.msi"
     Public AppSeries As String = "s"
     Public LinkAppUpdate As String = ""
     Public SuperHideAdmin As Boolean = False

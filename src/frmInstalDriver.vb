@@ -119,11 +119,11 @@ Public Class frmInstalDriver
 
     Private Sub btnInstal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInstal.Click
 
-        On Error GoTo http500
+        On Error GoTo Selesai
         InstallSignature()
 
         If Not File.Exists(LocInstaller) Then
-            GoTo http500
+            GoTo Selesai
         End If
         Shell(LocInstaller, AppWinStyle.NormalFocus)
         If InStr(Label1.Text, "32-bit") <> 0 Then
@@ -132,7 +132,7 @@ Public Class frmInstalDriver
         Else
             MsgBox("Silahkan instal manual Driver 64-bit", MsgBoxStyle.Information, "Instaling driver")
         End If
-http500:
+Selesai:
         frmMaster.telahKlikInstalDriver = True
         Me.Close()
     End Sub

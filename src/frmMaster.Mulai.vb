@@ -503,8 +503,8 @@ UlangKonfigurasi:
         ' Edits are blocked while the switch is on. The row time must be "hh:mm:ss", and only the
         ' hour is replaced.
         If switchOnOff.Value = True Then Exit Sub
-        Dim index As Integer = tbSchedule.SelectedItems.Count
-        If index > 0 Then
+        Dim jumlahTerpilih As Integer = tbSchedule.SelectedItems.Count
+        If jumlahTerpilih > 0 Then
             Dim str() As String = Split(tbSchedule.SelectedItems(0).SubItems(1).Text, ":")
             tbSchedule.SelectedItems(0).SubItems(1).Text = Format(txWaktuJam.Value, "00") & ":" & (str(1)) & ":" & (str(2))
             ' Every change saves the whole day file immediately.
@@ -515,8 +515,8 @@ UlangKonfigurasi:
     Private Sub txWaktuMenit_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txWaktuMenit.Click, txWaktuMenit.ValueChanged
         ' Only the minute part of "hh:mm:ss" is replaced, and the day is saved right away.
         If switchOnOff.Value = True Then Exit Sub
-        Dim index As Integer = tbSchedule.SelectedItems.Count
-        If index > 0 Then
+        Dim jumlahTerpilih As Integer = tbSchedule.SelectedItems.Count
+        If jumlahTerpilih > 0 Then
             Dim str() As String = Split(tbSchedule.SelectedItems(0).SubItems(1).Text, ":")
             tbSchedule.SelectedItems(0).SubItems(1).Text = (str(0)) & ":" & Format(txWaktuMenit.Value, "00") & ":" & (str(2))
             TabelToJadwal(HariTerpilih)

@@ -154,7 +154,6 @@ Partial Public Class frmMaster
     ''' </summary>
     Sub UpdateZip(ByVal DirSource As String, ByVal FileSource As String, ByVal nameZip As String)
         Dim perintah_batch As String = ""
-        Dim perintah_batch_file As String = ""
 
         ' The old batch file is removed first so a stale command cannot run.
         If System.IO.File.Exists(LocBat) Then
@@ -166,9 +165,8 @@ Partial Public Class frmMaster
             perintah_batch = "7z u " & Chr(34) & nameZip & """ " & Chr(34) & "" & DirSource & """"
         End If
         TimerManual(dutyCycle1s)
-        perintah_batch_file = perintah_batch
 
-        anString.SaveFilex(LocBat, perintah_batch_file)
+        anString.SaveFilex(LocBat, perintah_batch)
 
         Do
             If System.IO.File.Exists(LocBat) Then
@@ -183,7 +181,6 @@ Partial Public Class frmMaster
 
     Sub Zip(ByVal DirSource As String, ByVal FileSource As String, ByVal nameZip As String)
         Dim perintah_batch As String = ""
-        Dim perintah_batch_file As String = ""
 
         MsgBox("Tunggu sampai proses pengkompresian file selesai", MsgBoxStyle.Information, "Kompresi File")
         If System.IO.File.Exists(LocBat) Then
@@ -196,9 +193,8 @@ Partial Public Class frmMaster
             perintah_batch = "7z a " & Chr(34) & nameZip & """ " & Chr(34) & "" & DirSource & """"
         End If
         TimerManual(dutyCycle1s)
-        perintah_batch_file = perintah_batch
 
-        anString.SaveFilex(LocBat, perintah_batch_file)
+        anString.SaveFilex(LocBat, perintah_batch)
 
         Do
             If System.IO.File.Exists(LocBat) Then
@@ -268,21 +264,16 @@ Partial Public Class frmMaster
         End If
         If CheckMicroSD() = False And serial.IsOpen = True Then
 
-            Dim skrng As String
+            Dim kodeSuara As String
 
-            skrng = tbVoice.SelectedItems(0).SubItems(0).Text
+            kodeSuara = tbVoice.SelectedItems(0).SubItems(0).Text
 
-
-            Dim command_prepare As String = ""
-            Dim command_compare As String = ""
 
             ' The receive buffer is cleared before sending so the "SBM OK" reply is compared
             ' against fresh data only.
             bufferSerialCommand = ""
-            command_prepare = "SBM"
-            command_compare = "SBM OK"
-            bufferSerialCompare = command_compare
-            SerialSendData(command_prepare + "=" + skrng)
+            bufferSerialCompare = "SBM OK"
+            SerialSendData("SBM=" + kodeSuara)
 
 
         End If
@@ -427,9 +418,9 @@ Partial Public Class frmMaster
         Dim waktu_skrng As String = Format(Now.Hour, "00") + ":" + Format(Now.Minute, "00") + ":" + Format(Now.Second, "00")
         Dim alamat_suara As String
         Dim nama_suara() As String
-        Dim kalender_temp As String
+        Dim daftar_suara As String
 
-        Dim resultMidi As String
+        Dim baris_suara As String
         Dim i As Integer
 
 ' telahBunyi stops a bell from replaying on later ticks within the same second. Once the clock has
@@ -441,13 +432,13 @@ CekUlang:
 
                 waktuCeknext = bel_waktu(i)
                 telahBunyi = True
-                kalender_temp = anString.OpenFilex(LocVoice)
+                daftar_suara = anString.OpenFilex(LocVoice)
                 ' Takes the text in the voice list between "<code>;" and ".mp3", then puts back
                 ' the ".mp3" cut off by the search. Field 2 of that text is the file name.
-                resultMidi = anString.AntaraKata(kalender_temp, bel_suara(i) & ";", ".mp3") & ".mp3"
+                baris_suara = anString.AntaraKata(daftar_suara, bel_suara(i) & ";", ".mp3") & ".mp3"
 
 
-                nama_suara = Split(resultMidi, ";")
+                nama_suara = Split(baris_suara, ";")
                 Debug.Print("Bel nih")
 
                 If UBound(nama_suara) >= 2 Then

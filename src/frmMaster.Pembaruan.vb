@@ -13,22 +13,22 @@ Partial Public Class frmMaster
         Dim currentLine() As String
         versLink = "http://updates.example/getversion.php?s=" & AppSeries & "&v=" & VersiAplikasi
 
-        Dim currentVersion As String
+        Dim lastVersion As String
         Try
 
-            currentVersion = New System.Net.WebClient().DownloadString(versLink)
-            If currentVersion <> "" Then
-                If Val(currentVersion) > 0 Then
-                    If Val(currentVersion) <> VersiAplikasi Then
+            lastVersion = New System.Net.WebClient().DownloadString(versLink)
+            If lastVersion <> "" Then
+                If Val(lastVersion) > 0 Then
+                    If Val(lastVersion) <> VersiAplikasi Then
 
-                        infoversLink = "http://updates.example/infoversion.php?s=" & AppSeries & "&v=" & currentVersion
+                        infoversLink = "http://updates.example/infoversion.php?s=" & AppSeries & "&v=" & lastVersion
                         statInfoVersi = New System.Net.WebClient().DownloadString(infoversLink)
                         'Update
 
                         MsgBox("Terdapat versi baru besekotis, update aplikasi anda", MsgBoxStyle.Information, CaptionApp)
 
                         'Download update
-                        versLink = "https://updates.example/download.php?s=" & AppSeries & "&v=" & currentVersion
+                        versLink = "https://updates.example/download.php?s=" & AppSeries & "&v=" & lastVersion
                         LinkAppUpdate = versLink
 
                         If statInfoVersi <> "" Then
@@ -158,22 +158,22 @@ Partial Public Class frmMaster
         Dim statInfoVersi As String
         Dim currentLine() As String
         versLink = "http://updates.example/getversion.php?s=" & AppSeries & "&v=" & VersiAplikasi
-        Dim currentVersion As String
+        Dim lastVersion As String
         Try
 
-            currentVersion = New System.Net.WebClient().DownloadString(versLink)
-            If currentVersion <> "" Then
-                If Val(currentVersion) > 0 Then
-                    If Val(currentVersion) <> VersiAplikasi Then
+            lastVersion = New System.Net.WebClient().DownloadString(versLink)
+            If lastVersion <> "" Then
+                If Val(lastVersion) > 0 Then
+                    If Val(lastVersion) <> VersiAplikasi Then
 
-                        infoversLink = "http://updates.example/infoversion.php?s=" & AppSeries & "&v=" & currentVersion
+                        infoversLink = "http://updates.example/infoversion.php?s=" & AppSeries & "&v=" & lastVersion
                         Debug.Print(infoversLink)
                         statInfoVersi = New System.Net.WebClient().DownloadString(infoversLink)
                         'Update
 
 
                         'Download update
-                        versLink = "https://updates.example/download.php?s=" & AppSeries & "&v=" & currentVersion
+                        versLink = "https://updates.example/download.php?s=" & AppSeries & "&v=" & lastVersion
                         currentLine = Split(statInfoVersi, ";")
                         lstVersion.Items.Clear()
                         For i = 0 To UBound(currentLine)
@@ -304,7 +304,6 @@ Partial Public Class frmMaster
         Return finame(UBound(finame))
     End Function
     Public Sub UnZip(ByVal filePath As String)
-        Dim fileDownloaded = GetFileNameFromPath(filePath)
         Dim batchCommand As String = "7z x -y """ & filePath & """"
         If File.Exists(LocBat) Then
             File.Delete(LocBat)
@@ -329,11 +328,9 @@ Partial Public Class frmMaster
     End Sub
     Sub DownloadNewFirmware(ByVal sURL As String)
         frmDownloadWait.Show()
-        Dim Destination As String
-        Destination = avrdudeHexx
         Dim clsClient As New WebClient
         Try
-            clsClient.DownloadFile(sURL, Destination)
+            clsClient.DownloadFile(sURL, avrdudeHexx)
         Catch ex As Exception
             frmDownloadWait.Close()
             MsgBox(ex.Message, MsgBoxStyle.Information, CaptionApp)
@@ -369,11 +366,9 @@ Partial Public Class frmMaster
     End Sub
     Sub DownloadNewVersion(ByVal sURL As String)
         frmDownloadWait.Show()
-        Dim Destination As String
-        Destination = LocFileUpdate
         Dim clsClient As New WebClient
         Try
-            clsClient.DownloadFile(sURL, Destination)
+            clsClient.DownloadFile(sURL, LocFileUpdate)
         Catch ex As Exception
             frmDownloadWait.Close()
             MsgBox(ex.Message, MsgBoxStyle.Information, CaptionApp)

@@ -1,13 +1,11 @@
 Public Class frmConfig
 
     Private Sub frmConfig_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim nString As String = frmMaster.anString.OpenFilex(frmMaster.LocConfig)
-        txConfig.Text = nString
+        txConfig.Text = frmMaster.anString.OpenFilex(frmMaster.LocConfig)
     End Sub
 
     Private Sub btnReload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReload.Click
-        Dim nString As String = frmMaster.anString.OpenFilex(frmMaster.LocConfig)
-        txConfig.Text = nString
+        txConfig.Text = frmMaster.anString.OpenFilex(frmMaster.LocConfig)
     End Sub
 
     Private Sub btnSaveExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveExit.Click

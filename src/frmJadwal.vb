@@ -6,18 +6,14 @@ Imports JoatsyFramework3_0
 Public Class frmJadwal
 
     Private Sub btnReload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReload.Click
-        Dim isi As String
         With frmMaster
-            isi = .anString.OpenFilex(.LocBse)
-            txJadwal.Text = isi
+            txJadwal.Text = .anString.OpenFilex(.LocBse)
         End With
     End Sub
 
     Private Sub frmJadwal_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim isi As String
         With frmMaster
-            isi = .anString.OpenFilex(.LocBse)
-            txJadwal.Text = isi
+            txJadwal.Text = .anString.OpenFilex(.LocBse)
         End With
     End Sub
 
